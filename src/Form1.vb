@@ -1,18 +1,18 @@
 Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Skins As String() = IO.Directory.GetDirectories("skins\")
+        Dim Skins As String() = IO.Directory.GetDirectories("skins/")
         Dim skin As String, settingsFile As String
         For Each skin In Skins
-            ' Drops the "skins\" prefix (6 characters), so "skins\Aero" lists as "Aero";
+            ' Drops the "skins/" prefix (6 characters), so "skins/Aero" lists as "Aero";
             ' Button1_Click adds it back.
             skin = skin.Remove(0, 6)
             ListBox1.Items.Add(skin)
         Next
-        Skins = IO.Directory.GetFiles("settings\")
+        Skins = IO.Directory.GetFiles("settings/")
         For Each settingsFile In Skins
-            ' Strips "settings\" (9 characters) here and the last 4 characters, taken as ".xml",
-            ' below: "settings\Dark.xml" lists as "Dark".
+            ' Strips "settings/" (9 characters) here and the last 4 characters, taken as ".xml",
+            ' below: "settings/Dark.xml" lists as "Dark".
             settingsFile = settingsFile.Remove(0, 9)
             settingsFile = settingsFile.Remove(settingsFile.Length() - 4, 4)
             ListBox2.Items.Add(settingsFile)
