@@ -39,6 +39,8 @@ Public Class Form1Tests
         For Each id In StandIns().Except(others)
             Process.GetProcessById(id).Kill()
         Next
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Directory.Delete(folder, True)
     End Sub
 
     Private Function StandIns() As Integer()
