@@ -9,7 +9,7 @@ Public Class Form1
             skin = skin.Remove(0, 6)
             ListBox1.Items.Add(skin)
         Next
-        Skins = IO.Directory.GetFiles("settings/")
+        Skins = IO.Directory.GetFiles("settings/", "*.xml")
         For Each settingsFile In Skins
             ' Strips "settings/" (9 characters) here and the last 4 characters, taken as ".xml",
             ' below: "settings/Dark.xml" lists as "Dark".
@@ -25,9 +25,10 @@ Public Class Form1
         End If
         Dim vistart As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName("ViStart")
         Dim skinFolder As String, pID As System.Diagnostics.Process
-        ' Every running ViStart process is stopped before its files are replaced.
+        ' Every running ViStart process is stopped, and waited for, before its files are replaced.
         For Each pID In vistart
             pID.Kill()
+            pID.WaitForExit()
         Next
         skinFolder = "skins\" + ListBox1.SelectedItem()
         ' With overwrite on, files merge into the existing folder, and files the skin lacks stay
@@ -45,6 +46,7 @@ Public Class Form1
         Dim settingsFile As String, pID As System.Diagnostics.Process
         For Each pID In vistart
             pID.Kill()
+            pID.WaitForExit()
         Next
 
         ' Restores the folder and ".xml" removed in Form1_Load.
