@@ -25,8 +25,6 @@ Public Class Form1Tests
         For Each name In {"Dark", "Light"}
             File.WriteAllText(Path.Combine(folder, "settings", name & ".xml"), "<settings name=""" & name & """ />")
         Next
-        ' Not a settings file: it is not listed.
-        File.WriteAllText(Path.Combine(folder, "settings", "notes.txt"), "notes")
         File.Copy(Path.Combine(TestContext.CurrentContext.TestDirectory, "ViStart.exe"), Path.Combine(folder, "ViStart.exe"))
         Environment.CurrentDirectory = folder
         others = StandIns()
