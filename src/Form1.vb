@@ -24,11 +24,11 @@ Public Class Form1
             Exit Sub
         End If
         Dim vistart As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName("ViStart")
-        Dim skinFolder As String, pID As System.Diagnostics.Process
+        Dim skinFolder As String, vistartProcess As System.Diagnostics.Process
         ' Every running ViStart process is stopped, and waited for, before its files are replaced.
-        For Each pID In vistart
-            pID.Kill()
-            pID.WaitForExit()
+        For Each vistartProcess In vistart
+            vistartProcess.Kill()
+            vistartProcess.WaitForExit()
         Next
         skinFolder = "skins\" + ListBox1.SelectedItem()
         ' With overwrite on, files merge into the existing folder, and files the skin lacks stay
@@ -43,10 +43,10 @@ Public Class Form1
             Exit Sub
         End If
         Dim vistart As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName("ViStart")
-        Dim settingsFile As String, pID As System.Diagnostics.Process
-        For Each pID In vistart
-            pID.Kill()
-            pID.WaitForExit()
+        Dim settingsFile As String, vistartProcess As System.Diagnostics.Process
+        For Each vistartProcess In vistart
+            vistartProcess.Kill()
+            vistartProcess.WaitForExit()
         Next
 
         ' Restores the folder and ".xml" removed in Form1_Load.
