@@ -1,16 +1,16 @@
 Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Skins As String() = IO.Directory.GetDirectories("skins/")
+        Dim paths As String() = IO.Directory.GetDirectories("skins/")
         Dim skin As String, settingsFile As String
-        For Each skin In Skins
+        For Each skin In paths
             ' Drops the "skins/" prefix (6 characters), so "skins/Aero" lists as "Aero";
             ' Button1_Click adds it back.
             skin = skin.Remove(0, 6)
             ListBox1.Items.Add(skin)
         Next
-        Skins = IO.Directory.GetFiles("settings/", "*.xml")
-        For Each settingsFile In Skins
+        paths = IO.Directory.GetFiles("settings/", "*.xml")
+        For Each settingsFile In paths
             ' Strips "settings/" (9 characters) here and the last 4 characters, taken as ".xml",
             ' below: "settings/Dark.xml" lists as "Dark".
             settingsFile = settingsFile.Remove(0, 9)
